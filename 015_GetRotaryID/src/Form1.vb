@@ -75,6 +75,20 @@ Public Class Form1
         Return ar.Array
     End Function
 
+    ''' <summary>
+    ''' Turns the arrow to the switch position, scales it by ARROW_UNIT and moves it to the origin,
+    ''' so that its tip points at the number the switch is on.
+    ''' </summary>
+    Private Function CalculateArrowPoints(ByVal id As Integer) As Point()
+        Dim rotated() As Double = rotate(arrowPointsX, arrowPointsY, ARROW_POINT_NUM, id)
+        Dim pnts(ARROW_POINT_NUM - 1) As Point
+        For i As Integer = 0 To ARROW_POINT_NUM - 1
+            pnts(i) = New Point(System.Convert.ToInt32(rotated(2 * i) * ARROW_UNIT + ORIGIN_X), _
+                                System.Convert.ToInt32(rotated(2 * i + 1) * ARROW_UNIT + ORIGIN_Y))
+        Next
+        Return pnts
+    End Function
+
     Private Sub panel1_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles panel1.Paint
         Dim brush_black As Brush = New SolidBrush(Color.Black)
         Dim brush_white As Brush = New SolidBrush(Color.White)

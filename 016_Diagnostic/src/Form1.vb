@@ -43,7 +43,7 @@ Public Partial Class Form1
         For i = 0 To 6
             ' create label
             lbSlot(i) = New Label()
-            lbSlot(i).Text = "Slot " & i.ToString()
+            lbSlot(i).Text = "Slot " & (i + 1).ToString()
             lbSlot(i).Size = New Size(UNIT_LENGTH, LABEL_HEIGHT)
             Controls.Add(lbSlot(i))
             'create new pictureSlot
