@@ -167,15 +167,15 @@ namespace pac_i8093W_Dotnet
             // Tags must match the textbox order.
             ch = Int16.Parse(((Button)sender).Tag.ToString());
 
-            // Convert.ToInt32 reads the text as decimal, so "1A" throws a FormatException and "10"
-            // is stored as ten.
-            pac8093WNet.pac8093W.SetPreset(slotIndex, ch, (Int32)System.Convert.ToInt32(txtChPset[ch].Text));
+            // The box is labelled hex, so the text is read in base 16: "1A" is stored as 26.
+            pac8093WNet.pac8093W.SetPreset(slotIndex, ch, (Int32)System.Convert.ToInt32(txtChPset[ch].Text, 16));
         }
 
         private void SetLatchIndex(object sender, EventArgs e)
         {
             Int16 ch;
             ch = Int16.Parse(((CheckBox)sender).Tag.ToString());
+            pac8093WNet.pac8093W.SetIndexLatch(slotIndex, ch, ((CheckBox)sender).Checked ? 1 : 0);
         }
 	}
 }
