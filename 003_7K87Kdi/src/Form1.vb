@@ -39,8 +39,9 @@ Public Class Form1
     End Sub
 
     Private Sub btnOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpen.Click
-        ' The text is built as COM, port text, comma, baud; "1" and "9600" give "COM1,9600".
-        hPort = uart_Open("COM" + cmbPort.Text + "," + txtBuadRate.Text)
+        ' The text is built as port, comma, baud; the designer entries "1" to "5" get the COM
+        ' prefix that the detected ports already carry: "1" and "9600" give "COM1,9600".
+        hPort = uart_Open(If(cmbPort.Text.StartsWith("COM"), "", "COM") + cmbPort.Text + "," + txtBuadRate.Text)
         If hPort = New IntPtr(-1) Then
             MessageBox.Show("open com error,error code " & CStr(pac_GetLastError()))
             Return

@@ -41,7 +41,7 @@ Public Module Screen
     ''' <summary>
     ''' Answers the next message box with OK, from a timer that runs inside the box's modal loop.
     ''' </summary>
-    Public Sub AnswerOk()
+    Public Function AnswerOk() As System.Windows.Forms.Timer
         Dim timer As New System.Windows.Forms.Timer With {.Interval = 200}
         AddHandler timer.Tick, Sub()
                                    For Each box As Form In Application.OpenForms
@@ -53,6 +53,7 @@ Public Module Screen
                                    Next
                                End Sub
         timer.Start()
-    End Sub
+        Return timer
+    End Function
 
 End Module

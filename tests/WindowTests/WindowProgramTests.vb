@@ -47,6 +47,11 @@ Public Class WindowProgramTests
             Click(form, "btnWrite")
             Assert.Equal("1A", Find(Of TextBox)(form, "txtRead").Text)
             Click(form, "btnClose")
+            Find(Of ComboBox)(form, "cmbPort").SelectedIndex = Find(Of ComboBox)(form, "cmbPort").Items.Add("COM2")
+            Using AnswerOk()
+                Click(form, "btnOpen")
+            End Using
+            Assert.True(Find(Of Button)(form, "btnClose").Enabled)
         End Using
     End Sub
 
