@@ -17,7 +17,7 @@ namespace pac_ReadDILatch
             UInt32 retVal = 0;
             IntPtr PortID;
 
-            if (args.Count() < 4)
+            if (args.Count() < 5)
             {
                 Console.WriteLine("LANNOTRA (R) SDK Demo for XP-8000\n\n");
                 Console.WriteLine("This demo is only for 87K and 7K modules.\n");

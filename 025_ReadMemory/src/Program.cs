@@ -13,9 +13,9 @@ namespace ReadMemory
             // Fewer than three arguments prints usage; extra arguments are ignored.
             if (args.Count() >= 3)
             {
-                // The buffer is fixed at 4096 bytes regardless of the requested length, which caps
-                // a safe dwLength at 4096.
-                buffer = new byte[4096];
+                // The buffer holds exactly the requested length, which pac_ReadMemory fills; a
+                // negative length throws here.
+                buffer = new byte[Convert.ToUInt32(args[1])];
                 buffer.Initialize();
 
                 // Only 0 selects SRAM; any other number, not just 1, takes the EEPROM branch and
@@ -43,9 +43,7 @@ namespace ReadMemory
                     }
                 }
 
-                // The copy length comes from args[1], not from what pac_ReadMemory returned; a
-                // value above 4096 makes buffer[index] throw IndexOutOfRangeException, and a
-                // negative value makes the array allocation throw.
+                // The copy length comes from args[1], the same length the buffer was made with.
                 char[] chars = new char[Convert.ToInt32(args[1])];
                 for (int index = 0; index < Convert.ToInt32(args[1]); index++)
                 {

@@ -51,8 +51,9 @@ namespace uart_SendCmd
             else
             {
               
-                // The address is placed between "$0" and "M", so address 3 sends "$03M".
-                bRet = XPac.uart_SendCmd(hCom, XPac.AnsiString("$0" + Convert.ToInt32(args[1]) + "M"), ReceiveBuffer);
+                // The address goes between "$" and "M" as two hex digits, so address 3 sends "$03M"
+                // and address 26 sends "$1AM".
+                bRet = XPac.uart_SendCmd(hCom, XPac.AnsiString("$" + Convert.ToInt32(args[1]).ToString("X2") + "M"), ReceiveBuffer);
             }
 
             if (!bRet)

@@ -1,4 +1,5 @@
 using System.IO;
+using System.Linq;
 using Xunit;
 
 namespace ConsoleTests
@@ -89,6 +90,7 @@ namespace ConsoleTests
             Assert.Contains("DI latch value is 7", Demo.Run(device, "020_pacReadDILatch/pac_ReadDILatch", "COM1,115200", "1", "8", "1", "1"));
             Assert.Contains("Clear DI latch successfully.", Demo.Run(device, "020_pacReadDILatch/pac_ReadDILatch", "COM1,115200", "1", "8", "1", "0"));
             Assert.Contains("DI latch value is 2", Demo.Run(device, "020_pacReadDILatch/pac_ReadDILatch", "COM1,115200", "1", "8", "1", "1"));
+            Assert.Contains("usage: ", Demo.Run(device, "020_pacReadDILatch/pac_ReadDILatch", "COM1,115200", "1", "8", "1"));
         }
 
         [Fact]
@@ -134,6 +136,8 @@ namespace ConsoleTests
             Assert.Contains("The write value is World", Demo.Run(device, "027_WriteMemory/WriteMemory", "3", "World", "1"));
             Assert.Equal("The size of SRAM is 32\nHello", Demo.Run(device, "025_ReadMemory/ReadMemory", "10", "5", "0"));
             Assert.Equal("The size of EEPROM is 16\nWorld", Demo.Run(device, "025_ReadMemory/ReadMemory", "3", "5", "1"));
+            string large = Demo.Device("sram=" + string.Concat(Enumerable.Repeat("41", 4100)) + "\n");
+            Assert.Equal("The size of SRAM is 4100\n" + new string('A', 4100), Demo.Run(large, "025_ReadMemory/ReadMemory", "0", "4100", "0"));
         }
 
         [Fact]
@@ -147,9 +151,10 @@ namespace ConsoleTests
         [Fact]
         public void UartSendCmd_AnswersTheModuleNameFromASlotAndFromAnAddress()
         {
-            string device = Demo.Device("slot2.name=87017\nremote1.name=7050\n");
+            string device = Demo.Device("slot2.name=87017\nremote1.name=7050\nremote26.name=7060\n");
             Assert.Contains("!0087017", Demo.Run(device, "026_uartSendCmd/uart_SendCmd", "COM1,115200", "2"));
             Assert.Contains("!017050", Demo.Run(device, "026_uartSendCmd/uart_SendCmd", "COM2,9600", "1"));
+            Assert.Contains("!1A7060", Demo.Run(device, "026_uartSendCmd/uart_SendCmd", "COM2,9600", "26"));
             Assert.Contains("Send Cmd Error: No answer to the command", Demo.Run(device, "026_uartSendCmd/uart_SendCmd", "COM1,115200", "3"));
         }
 
