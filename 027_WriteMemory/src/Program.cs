@@ -59,6 +59,7 @@ namespace WriteMemory
                 {
                     Console.WriteLine("Write EEPROM failure!. " + XPac.pac_GetErrorMessage(XPac.pac_GetLastError()) +
                           " The error code is " + XPac.pac_GetLastError());
+                    XPac.pac_EnableEEPROM(false);
                     return;
                 }
 
