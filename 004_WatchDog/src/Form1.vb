@@ -31,7 +31,7 @@ Public Class Form1
     Private Sub timer1_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles timer1.Tick
         ' Shown before decrementing, so the first tick, one second after arming, displays 10.
         label1.Text = SecondsLeft.ToString
-        SecondsLeft = CType(SecondsLeft - 1, System.UInt32)
+        If SecondsLeft > 0 Then SecondsLeft = CType(SecondsLeft - 1, System.UInt32)
     End Sub
 
 End Class

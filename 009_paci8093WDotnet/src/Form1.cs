@@ -87,7 +87,7 @@ namespace pac_i8093W_Dotnet
         private void btnReset_Click_1(object sender, EventArgs e)
         {
             //Reset all channels
-            for (Int32 i = 0; i < 8; i++)
+            for (Int32 i = 0; i < 3; i++)
             {
                 pac8093WNet.pac8093W.ResetEncoder(slotIndex, i);
             }
