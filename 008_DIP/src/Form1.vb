@@ -55,6 +55,9 @@ Partial Public Class Form1
                 e.Graphics.DrawRectangle(black, 40 + (60 * i), 70, 30, 30)
             End If
         Next
+        red.Dispose()
+        white.Dispose()
+        black.Dispose()
     End Sub
     Private Sub button1_Click(sender As Object, e As EventArgs) Handles button1.Click
         dipValue = XPac.pac_GetDIPSwitch()

@@ -101,6 +101,9 @@ Public Class Form1
         pnts = CalculateArrowPoints(Me.CurrentRotaryID)
 
         e.Graphics.FillPolygon(brush_gray, pnts)
+        brush_black.Dispose()
+        brush_white.Dispose()
+        brush_gray.Dispose()
 
 
     End Sub
