@@ -37,7 +37,7 @@ namespace pac_i8093W_Dotnet
 
             CounterValue = 0;
             Frequency = 0;
-            for (i = (Int32)0; i < 3; i++)
+            for (i = 0; i < 3; i++)
             {
                 // The same locals are reused for every channel, so a call that leaves its ref
                 // argument untouched shows the previous channel's value.
@@ -58,7 +58,7 @@ namespace pac_i8093W_Dotnet
         {
             // The combo index is used directly as the slot number, so items must stay in slot
             // order starting at Slot 0.
-            slotIndex = (Int32)cboSlotIndex.SelectedIndex;
+            slotIndex = cboSlotIndex.SelectedIndex;
             pac8093WNet.pac8093W.Init(slotIndex);
 
             txtLibVer.Text = String.Format("{0:X4}", pac8093WNet.pac8093W.LibVersion());
@@ -168,7 +168,7 @@ namespace pac_i8093W_Dotnet
             ch = Int16.Parse(((Button)sender).Tag.ToString());
 
             // The box is labelled hex, so the text is read in base 16: "1A" is stored as 26.
-            pac8093WNet.pac8093W.SetPreset(slotIndex, ch, (Int32)System.Convert.ToInt32(txtChPset[ch].Text, 16));
+            pac8093WNet.pac8093W.SetPreset(slotIndex, ch, System.Convert.ToInt32(txtChPset[ch].Text, 16));
         }
 
         private void SetLatchIndex(object sender, EventArgs e)
