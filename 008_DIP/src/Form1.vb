@@ -40,7 +40,7 @@ Partial Public Class Form1
         Dim white As Brush = New SolidBrush(Color.White)
         Dim black As New Pen(Color.Black, 5.0F)
 
-        e.Graphics.FillRectangle(red, 10, 10, 510, 120)
+        e.Graphics.FillRectangle(red, ORIGIN_X, ORIGIN_Y, 510, 120)
         For n As Integer = 0 To 7
             e.Graphics.FillRectangle(white, 40 + (60 * n), 40, 30, 60)
         Next
