@@ -56,15 +56,15 @@ Public Class Form1
     Private Sub btnRead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRead.Click
         Dim Data As UInt32 = 0
         Dim ChStatus As UInt32 = 0
-        Dim data2 As Integer
-        Dim data1 As Integer
-        Dim data3 As Integer
+        Dim doChannel As Integer
+        Dim diChannel As Integer
+        Dim address As Integer
         'Retrieve user input
-        data1 = CInt(txtDIChannel.Text)
-        data2 = CInt(txtDOChannel.Text)
-        data3 = CInt(txtAddress.Text)
+        diChannel = CInt(txtDIChannel.Text)
+        doChannel = CInt(txtDOChannel.Text)
+        address = CInt(txtAddress.Text)
         'Read digital input
-        If (pac_ReadDIO(hPort, PAC_REMOTE_IO(data3), data1, data2, Data, ChStatus) = False) Then
+        If (pac_ReadDIO(hPort, PAC_REMOTE_IO(address), diChannel, doChannel, Data, ChStatus) = False) Then
             MessageBox.Show("Read data error")
         Else
             ' Shown in decimal, unlike the hexadecimal DO entry: 31 here is 1F there.
@@ -75,13 +75,13 @@ Public Class Form1
 
     Private Sub btnWrite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnWrite.Click
         'Retrieve user input
-        Dim data2 As Integer
-        Dim data3 As Integer
-        data3 = CInt(txtAddress.Text)
-        data2 = CInt(txtDOChannel.Text)
+        Dim doChannel As Integer
+        Dim address As Integer
+        address = CInt(txtAddress.Text)
+        doChannel = CInt(txtDOChannel.Text)
         'Write digital output
-        Dim data1 As UInt32 = Convert.ToUInt32(txtDOValue.Text, 16)
-        If (pac_WriteDO(hPort, PAC_REMOTE_IO(data3), data2, data1) = False) Then
+        Dim doValue As UInt32 = Convert.ToUInt32(txtDOValue.Text, 16)
+        If (pac_WriteDO(hPort, PAC_REMOTE_IO(address), doChannel, doValue) = False) Then
             MessageBox.Show("Write data error")
         End If
 
